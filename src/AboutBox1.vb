@@ -6,5 +6,4 @@ Public Class AboutBox1
         Me.LabelTitle.Text = My.Application.Info.Title
         Me.LabelVersion.Text = "Version " & My.Application.Info.Version.ToString()
     End Sub
-
 End Class

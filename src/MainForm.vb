@@ -18,14 +18,14 @@ Public Class MainForm
             ' The tray opens at shutdown only when the box is ticked. The box starts ticked and
             ' its state is not saved between runs.
             If (CheckBox1.CheckState = CheckState.Checked And e.CloseReason = CloseReason.WindowsShutDown) Then
-                Dim EjectNow = mciSendString("set CDAudio door open", 0, 0, 0)
+                mciSendString("set CDAudio door open", 0, 0, 0)
             End If
         End If
     End Sub
 
     
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
-        Dim EjectNow = mciSendString("set CDAudio door open", 0, 0, 0)
+        mciSendString("set CDAudio door open", 0, 0, 0)
     End Sub
 
 
@@ -37,7 +37,7 @@ Public Class MainForm
 
 
     Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
-        Dim CloseItNow = mciSendString("set CDAudio door closed", 0, 0, 0)
+        mciSendString("set CDAudio door closed", 0, 0, 0)
     End Sub
 
 
@@ -70,11 +70,11 @@ Public Class MainForm
     End Sub
 
     Private Sub tsmiClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmiClose.Click
-        Dim CloseItNow = mciSendString("set CDAudio door closed", 0, 0, 0)
+        mciSendString("set CDAudio door closed", 0, 0, 0)
     End Sub
 
     Private Sub tsmiEject_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmiEject.Click
-        Dim EjectNow = mciSendString("set CDAudio door open", 0, 0, 0)
+        mciSendString("set CDAudio door open", 0, 0, 0)
     End Sub
 
     Private Sub tsmiAbout_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmiAbout.Click
